@@ -106,6 +106,15 @@ namespace TorviRel
 			InitializeComponent();
 		}
 
+		/// <summary>
+		/// The main entry point for the application.
+		/// </summary>
+		[STAThread]
+		static void Main()
+		{
+			Application.Run(new FormMplInt());
+		}
+
 		// variable for Callback Function
 		MC07.PLPMC07CALLBACK XAdrIntCallBack=new MC07.PLPMC07CALLBACK(AdrIntCallBackX);
 		/// <summary>

@@ -12,7 +12,7 @@ Namespace TorviRel
 ''' must be held in a field for as long as the driver may call it, because the function pointer
 ''' handed to native code does not keep the delegate alive.
 ''' </summary>
-Module Mc07A
+Public Module Mc07A
 
 	'       <<< Declare Common Data of VB >>>                               *
 	'-----------------------------------------------------------------------*

@@ -80,6 +80,15 @@ namespace MplSample
 			InitializeComponent();
 
 		}
+
+		/// <summary>
+		/// アプリケーションのメイン エントリ ポイントです。
+		/// </summary>
+		[STAThread]
+		static void Main()
+		{
+			Application.Run(new FormMplSample());
+		}
 		/// <summary>
 		/// Opens board 0. Only on success does it enable the drive, stop and reset buttons and show
 		/// the current position; a failure leaves them all disabled.

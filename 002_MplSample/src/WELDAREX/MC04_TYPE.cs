@@ -3,6 +3,21 @@ using System.Runtime.InteropServices;
 namespace WELDAREX
 {
 	/// <summary>
+	/// 戻り値構造体
+	/// </summary>
+	[StructLayout(LayoutKind.Sequential)]
+	public struct MC07_S_RESULT
+	{
+		/// <summary>戻り値[4]: [1] はエラーコード</summary>
+		[MarshalAs(UnmanagedType.ByValArray, SizeConst = 4)]
+		public ushort[] MC07_Result;
+		public MC07_S_RESULT(ushort dummy)
+		{
+			MC07_Result = new ushort[4];
+		}
+	}
+
+	/// <summary>
 	/// スレーブボード情報構造体
 	/// </summary>
 	[StructLayout(LayoutKind.Sequential)]
