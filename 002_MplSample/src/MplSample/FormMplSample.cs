@@ -1864,6 +1864,7 @@ namespace MplSample
 			this.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen;
 			this.Text = "MPL-31 Sample Program";
 			this.Load += new System.EventHandler(this.FormMplSample_Load);
+			this.Closing += new System.ComponentModel.CancelEventHandler(this.FormMplSample_Closing);
 			this.GroupBox1.ResumeLayout(false);
 			this.groupBox3.ResumeLayout(false);
 			this.ResumeLayout(false);
