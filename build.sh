@@ -11,9 +11,10 @@ for project in 001_TorviRel/tests/FormMplInt.Tests.csproj 002_MplSample/tests/Mp
 	dotnet build "$project" -nologo -v q || exit 1
 done
 runner="$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-passed=0 failed=0
+passed=0 failed=0 log=$(mktemp)
 for tests in 001_TorviRel/tests/bin/Debug/net48/FormMplInt.Tests.dll 002_MplSample/tests/bin/Debug/net48/MplSample.Tests.dll 003_ZenlaTia/tests/bin/Debug/net48/ZenlaTia.Tests.exe; do
-	summary=$(LD_LIBRARY_PATH="$PWD/stubs/bin" timeout 600 mono "$runner" "$tests" | tee /dev/stderr | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' | tail -n 1)
+	LD_LIBRARY_PATH="$PWD/stubs/bin" timeout 600 mono "$runner" "$tests" 2>&1 | tee "$log"
+	summary=$(grep -ao 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$log" | tail -n 1)
 	if [[ -z $summary ]]; then
 		echo "$tests: the runner ended without a summary" >&2
 		failed=$((failed + 1))
@@ -23,5 +24,7 @@ for tests in 001_TorviRel/tests/bin/Debug/net48/FormMplInt.Tests.dll 002_MplSamp
 	passed=$((passed + total - errors - fails - skipped))
 	failed=$((failed + errors + fails))
 done
+rm -f "$log"
+echo
 echo "$passed passed, $failed failed"
 [[ $failed -eq 0 ]]
