@@ -42,7 +42,8 @@ typedef struct {
 	int open, driving, scan_dir, quarter, origin, int_open;
 	int32_t address, start, target, limit;
 	uint16_t status1, stop_request, org_status;
-	uint32_t error_status;
+	uint32_t error_status, settings[256], org_margin;
+	uint16_t org_spec;
 	INT_SLOT rdy, adr;
 } AXIS;
 
@@ -159,10 +160,10 @@ static void start_drive(AXIS *a, int scan_dir, int32_t target, int origin)
 	a->origin = origin;
 	a->limit = limit_from_env();
 	a->status1 = (a->status1 & ~(ST_LIMIT | ST_SLSTOP | ST_FSSTOP)) | ST_DRIVE;
-	if (!thread_running) {
-		pthread_t t;
-		thread_running = pthread_create(&t, NULL, motion, NULL) == 0;
+	pthread_t t;
+	if (!thread_running && pthread_create(&t, NULL, motion, NULL) == 0) {
 		pthread_detach(t);
+		thread_running = 1;
 	}
 }
 
@@ -206,6 +207,8 @@ int MC07_LWDrive(uint32_t h, uint16_t cmd, uint32_t *data, MC07_S_RESULT *r)
 		start_drive(a, 0, a->address + (int32_t)*data, 0);
 	else if (cmd == 0x15)
 		start_drive(a, 0, (int32_t)*data, 0);
+	else
+		a->settings[cmd & 0xFF] = *data;
 	return done(r, 0);
 }
 
@@ -268,15 +271,23 @@ int MC07_ReadOrgStatus(uint32_t h, uint16_t *status, MC07_S_RESULT *r)
 	return done(r, 0);
 }
 
-/* The origin settings are accepted; the origin return here needs neither. */
+/* The settings are kept; the origin return here, to address 0, uses none of them. */
 int MC07_SetOrgSpec(uint32_t h, uint16_t spec, MC07_S_RESULT *r)
 {
-	return done(r, axis_of(h) ? 0 : ERR_HANDLE);
+	AXIS *a = axis_of(h);
+	if (!a)
+		return done(r, ERR_HANDLE);
+	a->org_spec = spec;
+	return done(r, 0);
 }
 
 int MC07_SetOrgMarginPulse(uint32_t h, uint32_t pulses, MC07_S_RESULT *r)
 {
-	return done(r, axis_of(h) ? 0 : ERR_HANDLE);
+	AXIS *a = axis_of(h);
+	if (!a)
+		return done(r, ERR_HANDLE);
+	a->org_margin = pulses;
+	return done(r, 0);
 }
 
 int MC07_BPortOpen(uint16_t board, uint16_t port, uint32_t *h, MC07_S_RESULT *r)
