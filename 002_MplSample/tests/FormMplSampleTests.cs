@@ -156,8 +156,8 @@ public class FormMplSampleTests : IDisposable
 	{
 		form.button_Open.PerformClick();
 		form.button_Reset.PerformClick();
-		form.button_Cw_Index.PerformClick();
-		form.button_Cw_Index.PerformClick();
+		for (int i = 0; i < 4; i++)
+			form.button_Cw_Index.PerformClick();
 		ClickLater(form.button_SlowStop);
 		form.button_Org.PerformClick();
 		Assert.Equal("SLSTOP was input.", form.label_Message.Text);

@@ -151,8 +151,9 @@ Public Class SmpTests
     Public Sub OrgStoppedShowsTheStopFromTheOriginStatus()
         Click("Button_Open")
         Click("Button_Reset")
-        Click("Button_Cw_Index")
-        Click("Button_Cw_Index")
+        For i = 1 To 4
+            Click("Button_Cw_Index")
+        Next
         ClickLater("Button_FastStop")
         Click("Button_Org")
         Assert.Equal("FSSTOP was input.", Message())
