@@ -335,17 +335,16 @@ int MC07_BPortIn(uint32_t h, uint16_t *data, MC07_S_RESULT *r)
 	return done(r, 0);
 }
 
-static INT_SLOT *slot_of(AXIS *a, uint32_t factor)
+/* Takes the lock and finds the registration of an interrupt factor on an open axis, or NULL. */
+static INT_SLOT *slot_of(uint32_t h, uint32_t factor)
 {
-	return factor == INT_RDY ? &a->rdy : factor == INT_ADR ? &a->adr : NULL;
+	AXIS *a = axis_of(h);
+	return !a ? NULL : factor == INT_RDY ? &a->rdy : factor == INT_ADR ? &a->adr : NULL;
 }
 
 int MC07_SetIntCallBack(uint32_t h, uint32_t factor, INT_CALLBACK func, uint32_t user_data, MC07_S_RESULT *r)
 {
-	AXIS *a = axis_of(h);
-	if (!a)
-		return done(r, ERR_HANDLE);
-	INT_SLOT *s = slot_of(a, factor);
+	INT_SLOT *s = slot_of(h, factor);
 	if (!s)
 		return done(r, ERR_PARAM);
 	s->func = func;
@@ -355,10 +354,7 @@ int MC07_SetIntCallBack(uint32_t h, uint32_t factor, INT_CALLBACK func, uint32_t
 
 int MC07_SetIntEvent(uint32_t h, uint32_t factor, uint32_t event, MC07_S_RESULT *r)
 {
-	AXIS *a = axis_of(h);
-	if (!a)
-		return done(r, ERR_HANDLE);
-	INT_SLOT *s = slot_of(a, factor);
+	INT_SLOT *s = slot_of(h, factor);
 	if (!s)
 		return done(r, ERR_PARAM);
 	s->event = event;
@@ -367,10 +363,7 @@ int MC07_SetIntEvent(uint32_t h, uint32_t factor, uint32_t event, MC07_S_RESULT 
 
 int MC07_ReadIntStatus(uint32_t h, uint32_t factor, uint32_t *status, MC07_S_RESULT *r)
 {
-	AXIS *a = axis_of(h);
-	if (!a)
-		return done(r, ERR_HANDLE);
-	INT_SLOT *s = slot_of(a, factor);
+	INT_SLOT *s = slot_of(h, factor);
 	if (!s)
 		return done(r, ERR_PARAM);
 	*status = s->last_status;
