@@ -89,6 +89,7 @@ namespace MplSample
 		{
 			Application.Run(new FormMplSample());
 		}
+
 		/// <summary>
 		/// Opens board 0. Only on success does it enable the drive, stop and reset buttons and show
 		/// the current position; a failure leaves them all disabled.
