@@ -1581,6 +1581,18 @@ namespace TorviRel
 			{
 				label_Message.Text="Event Int Demonstration End";
 			}
+			// A worker whose event never came still waits on it: all are stopped and joined
+			// before the handles are closed.
+			AdrIntWorkerObject.RequestStop();
+			XRdyIntWorkerObject.RequestStop();
+			YRdyIntWorkerObject.RequestStop();
+			ZRdyIntWorkerObject.RequestStop();
+			ARdyIntWorkerObject.RequestStop();
+			ThreadAdrIntDriveControl.Join();
+			ThreadDriveControlX.Join();
+			ThreadDriveControlY.Join();
+			ThreadDriveControlZ.Join();
+			ThreadDriveControlA.Join();
 												/* close event handle */
 			
 			WIN32.CloseHandle(hAdrEvent);
