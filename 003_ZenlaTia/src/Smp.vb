@@ -889,10 +889,12 @@ Public Class Smp
 
     ''' <summary>
     ''' The End statement ends the process at once without raising the Closed event, so Smp_Closed
-    ''' does not run. For that reason End is enabled only while the device is closed.
+    ''' is called first to close the general-purpose IO ports. End is enabled only while the
+    ''' device is closed.
     ''' </summary>
     Private Sub Command_End_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button_End.Click
 
+        Smp_Closed(Me, New System.EventArgs())
         End
 
     End Sub

@@ -213,18 +213,29 @@ Public Class SmpTests
     End Sub
 
     <Fact>
-    Public Sub EndEndsTheProgram()
-        Dim child = Process.Start(New ProcessStartInfo(Process.GetCurrentProcess().MainModule.FileName, """" & New Uri(GetType(SmpTests).Assembly.CodeBase).LocalPath & """") With {.UseShellExecute = False})
+    Public Sub EndClosesThePortsAndEndsTheProgram()
+        Dim child = Process.Start(New ProcessStartInfo(Process.GetCurrentProcess().MainModule.FileName, """" & New Uri(GetType(SmpTests).Assembly.CodeBase).LocalPath & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Assert.True(child.WaitForExit(30000))
         Assert.Equal(0, child.ExitCode)
+        Assert.Equal("input port closed", child.StandardOutput.ReadToEnd())
     End Sub
 End Class
 
-''' <summary>The child process of EndEndsTheProgram: Smp's End must end it before Main returns 1.</summary>
+''' <summary>
+''' The child process of EndClosesThePortsAndEndsTheProgram: with the general-purpose IO open, Smp's
+''' End must end it before Main returns 1, and tells on the way out whether the input port is open.
+''' </summary>
 Module Program
     Function Main() As Integer
         Dim form As New Smp()
         form.Show()
+        CType(form.Controls.Find("Button_OpenGenIO", True)(0), Button).PerformClick()
+        Dim hInPort1 = CInt(GetType(Smp).GetField("hInPort1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form))
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                            Dim result As Mc07A.MC07_S_RESULT
+                                                            result.Initialize()
+                                                            Console.Write(If(Mc07A.MC07_BPortIn(hInPort1, 0S, result), "input port open", "input port closed"))
+                                                        End Sub
         CType(form.Controls.Find("Button_End", True)(0), Button).PerformClick()
         Return 1
     End Function
