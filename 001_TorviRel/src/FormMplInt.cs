@@ -307,7 +307,7 @@ namespace TorviRel
 			MC07_S_RESULT MC07_ResultZ=new MC07_S_RESULT(0);
 			MC07_S_RESULT MC07_ResultA=new MC07_S_RESULT(0);
 			bool ret_X, ret_Y, ret_Z;
-			bool ret_A=false;;
+			bool ret_A=false;
 
 			ret_X = MC07.CloseDevInt(hDevX, ref MC07_ResultX);
 			ret_Y = MC07.CloseDevInt(hDevY, ref MC07_ResultY);
@@ -316,7 +316,7 @@ namespace TorviRel
 
 			ret_X = MC07.ClearIntSet(hDevX, ref MC07_ResultX);
 			ret_Y =MC07.ClearIntSet(hDevY, ref MC07_ResultY);
-			ret_Z =MC07.ClearIntSet(hDevZ, ref MC07_ResultA);
+			ret_Z =MC07.ClearIntSet(hDevZ, ref MC07_ResultZ);
 			ret_A =MC07.ClearIntSet(hDevA, ref MC07_ResultA);
 		}
 
@@ -527,7 +527,7 @@ namespace TorviRel
 			ushort Status1Y=0;
 			ushort Status1Z=0;
 			ushort Status1A=0;
-										/* exbel the screen blank */
+										/* make the screen blank */
 			label_MessageX.Text="";
 			label_MessageY.Text="";
 			label_MessageZ.Text="";
@@ -951,7 +951,7 @@ namespace TorviRel
 		}											/* end of private void RdyIntCallBack() */
 
 
-		// ***********************  Workumer for Event ***************************
+		// ***********************  Worker for Event ***************************
 		public class AdrIntWorker
 		{
 			// This method will be called when the thread is started.
@@ -1055,7 +1055,7 @@ namespace TorviRel
 
 		
 
-		// ***********************  Workumer for Event ***************************
+		// ***********************  Worker for Event ***************************
 		public class XRdyIntWorker
 		{
 			// This method will be called when the thread is started.
@@ -1125,7 +1125,7 @@ namespace TorviRel
 			private volatile bool _shouldStop;
 		}
 
-		// ***********************  Workumer for Event ***************************
+		// ***********************  Worker for Event ***************************
 		public class YRdyIntWorker
 		{
 			// This method will be called when the thread is started.
@@ -1175,7 +1175,7 @@ namespace TorviRel
 			private volatile bool _shouldStop;
 		}
 		
-		// ***********************  Workumer for Event ***************************
+		// ***********************  Worker for Event ***************************
 		public class ZRdyIntWorker
 		{
 			// This method will be called when the thread is started.
@@ -1223,7 +1223,7 @@ namespace TorviRel
 			private volatile bool _shouldStop;
 		}
 		
-		// ***********************  Workumer for Event ***************************
+		// ***********************  Worker for Event ***************************
 		public class ARdyIntWorker
 		{
 			// This method will be called when the thread is started.
@@ -1285,7 +1285,7 @@ namespace TorviRel
 			ushort Status1Z=0;
 			ushort Status1A=0;
 
-										  /* exbel the screen blank */
+										  /* make the screen blank */
 			label_MessageX.Text="";
 			label_MessageY.Text="";
 			label_MessageZ.Text="";
