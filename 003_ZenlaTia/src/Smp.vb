@@ -254,7 +254,7 @@ Public Class Smp
         Label_Message.Text = ""
 
         'デバイスのオープン
-        If Not Mc07A.MC07_BOpen(0, 0, hDev, MC07_Result) Then
+        If Not Mc07A.MC07_BOpen(0, Mc07A.MC07_X, hDev, MC07_Result) Then
             Label_Message.Text = "It failed in MC07_BOpen() : MC07_Result(1)=" & Str(MC07_Result.MC07_Result(1))
             Exit Sub
         End If
@@ -506,7 +506,7 @@ Public Class Smp
         If Not CheckStatus1(hDev) Then Exit Sub
 
         '原点復帰動作の実行
-        If Not Mc07A.MC07_Org(hDev, 3, MC07_Result) Then
+        If Not Mc07A.MC07_Org(hDev, Mc07A.MC07_ORG3, MC07_Result) Then
             Label_Message.Text = "It failed in MC07_Org() : MC07_Result(1)=" & Str(MC07_Result.MC07_Result(1))
             Exit Sub
         End If
@@ -662,7 +662,7 @@ Public Class Smp
         End If
 
         ' 原点復帰動作
-        If Not Mc07A.MC07_Org(hDev, 3, MC07_Result) Then
+        If Not Mc07A.MC07_Org(hDev, Mc07A.MC07_ORG3, MC07_Result) Then
             Label_Message.Text = "It failed in MC07_Org() : MC07_Result(1)=" & Str(MC07_Result.MC07_Result(1))
             Call ButtonEnable()
             Exit Sub
@@ -968,13 +968,13 @@ Public Class Smp
         Label_Message_GenIO.Text = ""
 
         'ポートのオープン（Input Port）
-        If Not Mc07A.MC07_BPortOpen(0, 0, hInPort1, MC07_Result) Then
+        If Not Mc07A.MC07_BPortOpen(0, Mc07A.MC07_IO_IN_PORT1, hInPort1, MC07_Result) Then
             Label_Message_GenIO.Text = "It failed in MC07_BPortOpen() : MC07_Result(1)=" & Str(MC07_Result.MC07_Result(1))
             Exit Sub
         End If
 
         'ポートのオープン（Output Port）
-        If Not Mc07A.MC07_BPortOpen(0, 256, hOutPort1, MC07_Result) Then
+        If Not Mc07A.MC07_BPortOpen(0, Mc07A.MC07_IO_OUT_PORT1, hOutPort1, MC07_Result) Then
             Label_Message_GenIO.Text = "It failed in MC07_BPortOpen() : MC07_Result(1)=" & Str(MC07_Result.MC07_Result(1))
             ' The input port opened above is closed so that a failed output open leaves neither
             ' port held.
